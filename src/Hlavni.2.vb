@@ -51,8 +51,8 @@ Partial Public Class Hlavni
             Directory.CreateDirectory("xml")
         End If
 
-        If Directory.Exists("xml\response") = False Then
-            Directory.CreateDirectory("xml\response")
+        If Directory.Exists(Path.Combine("xml", "response")) = False Then
+            Directory.CreateDirectory(Path.Combine("xml", "response"))
         End If
 
         If Directory.Exists("data") = False Then

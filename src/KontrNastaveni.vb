@@ -5,7 +5,7 @@ Public Class KontrNastaveni
     ''' left unchanged on success. odkud 1 adds checks against the loaded grid, and odkud 2 skips
     ''' the file checks.
     ''' </summary>
-    Public Function b(ByRef hlaska As String, ByVal odkud As Integer) As Boolean
+    Public Function KontrNastav(ByRef hlaska As String, ByVal odkud As Integer) As Boolean
         Dim frmHlavni As Hlavni = Hlavni
         If frmHlavni.PathPohoda = "" Then
             hlaska = "Není zadána cesta do adresáře SW Pohoda!"

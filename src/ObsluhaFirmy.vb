@@ -7,7 +7,7 @@ Public Class ObsluhaFirmy
     ''' ';' field, and shorter lines are skipped. On error, companies already added stay listed.
     ''' </summary>
     Sub nactiFirmy()
-        Dim s As String = IO.Directory.GetCurrentDirectory() & "\data\firmy.txt"
+        Dim s As String = IO.Path.Combine(IO.Directory.GetCurrentDirectory(), "data", "firmy.txt")
         Hlavni.CBFirma.Items.Clear()
         Try
             If File.Exists(s) Then

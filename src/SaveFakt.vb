@@ -325,7 +325,7 @@ Public Class SaveFakt
 
             ' One file per document code. A new run of the same type overwrites it. The xml folder
             ' under the current directory has to exist, or Create throws and the whole run fails.
-            Using writeXml As XmlWriter = System.Xml.XmlWriter.Create(Directory.GetCurrentDirectory & "\xml\" & kodDokl & ".xml", rowValue)
+            Using writeXml As XmlWriter = System.Xml.XmlWriter.Create(Path.Combine(Directory.GetCurrentDirectory, "xml", kodDokl & ".xml"), rowValue)
                 writeXml.WriteStartDocument()
                 writeXml.WriteStartElement("dat", "dataPack", "http://www.stormware.cz/schema/version_2/data.xsd")
                 ' The typ and inv prefixes are declared once on the root. Child elements are

@@ -1,0 +1,72 @@
+''' <summary>
+''' Modeless window asking for a template's new name. "renam" moves the template to the new name,
+''' "kopie" copies it there. It hides rather than closes, and raises CloseForm however it ends.
+''' </summary>
+Public Class SablRename
+    Inherits Form
+
+    Public Event CloseForm()
+    Public Event CloseFormOk(newName As String)
+
+    Private ReadOnly sablNast As New SablNast
+    Private akce As String = ""
+    Private typ As String = ""
+    Private nazev As String = ""
+    Private ReadOnly LText As New Label With {.Text = "Nový název šablony:"}
+    Private ReadOnly TBNazev As New TextBox
+    Private WithEvents BOk As New Button With {.Text = "OK"}
+    Private WithEvents BStorno As New Button With {.Text = "Zrušit"}
+
+    Public Sub New()
+        LText.SetBounds(12, 12, 360, 20)
+        TBNazev.SetBounds(12, 36, 360, 20)
+        BOk.SetBounds(216, 68, 75, 25)
+        BStorno.SetBounds(297, 68, 75, 25)
+        Controls.AddRange({LText, TBNazev, BOk, BStorno})
+        AcceptButton = BOk
+        CancelButton = BStorno
+        ClientSize = New Size(384, 104)
+        FormBorderStyle = FormBorderStyle.FixedDialog
+        MaximizeBox = False
+        MinimizeBox = False
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+
+    Public Sub ShowIn(akce As String, typ As String, nazev As String)
+        Me.akce = akce
+        Me.typ = typ
+        Me.nazev = nazev
+        Text = If(akce = "renam", "Přejmenování šablony", "Kopie šablony")
+        TBNazev.Text = nazev
+        Show()
+    End Sub
+
+    Private Sub BOk_Click(sender As Object, e As EventArgs) Handles BOk.Click
+        Dim novy As String = TBNazev.Text
+        If novy = "" Then
+            MessageBox.Show("Není zadán název šablony.", "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
+        Dim pole As String() = sablNast.LoadSablona(typ, nazev).Split(";"c)
+        If pole.Length > 1 Then
+            pole(1) = novy
+            ' Deleted before the save, so a rename to the same name keeps the template.
+            If akce = "renam" Then sablNast.DelSabl(typ, nazev)
+            sablNast.SaveSablona(typ, novy, "", String.Join(";", pole))
+        End If
+        Hide()
+        RaiseEvent CloseFormOk(novy)
+        RaiseEvent CloseForm()
+    End Sub
+
+    Private Sub BStorno_Click(sender As Object, e As EventArgs) Handles BStorno.Click
+        Close()
+    End Sub
+
+    Private Sub SablRename_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        e.Cancel = True
+        Hide()
+        RaiseEvent CloseForm()
+    End Sub
+
+End Class
