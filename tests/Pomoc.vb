@@ -35,6 +35,8 @@ Friend Module Pomoc
         Zpravy.Clear()
         Dialogy.Clear()
         Casovac.Start()
+        ' A window left open by a failed test is not taken over.
+        Global.ImportSeznamuDokladu.My.MyProject.Forms.Hlavni = Nothing
         Dim hl As ImportSeznamuDokladu.Hlavni = Global.ImportSeznamuDokladu.My.MyProject.Forms.Hlavni
         hl.Show()
         Application.DoEvents()
