@@ -17,13 +17,13 @@ Public Class SablNast
     End Function
 
     ''' <summary>
-    ''' Stores the line under (typ, nazev), replacing the one already there. The third argument is
-    ''' taken as the callers pass it ("") and not used.
+    ''' Stores the line under (typ, nazev), in place of the one already there. The third argument
+    ''' is taken as the callers pass it ("") and not used.
     ''' </summary>
     Public Sub SaveSablona(typ As String, nazev As String, x As String, radek As String)
         Dim list As List(Of String) = Radky()
-        list.RemoveAll(Function(r) JeSablona(r, typ, nazev))
-        list.Add(radek)
+        Dim i As Integer = list.FindIndex(Function(r) JeSablona(r, typ, nazev))
+        If i < 0 Then list.Add(radek) Else list(i) = radek
         File.WriteAllLines(soubor, list)
     End Sub
 

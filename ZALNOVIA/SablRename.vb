@@ -50,9 +50,13 @@ Public Class SablRename
         Dim pole As String() = sablNast.LoadSablona(typ, nazev).Split(";"c)
         If pole.Length > 1 Then
             pole(1) = novy
-            ' Deleted before the save, so a rename to the same name keeps the template.
-            If akce = "renam" Then sablNast.DelSabl(typ, nazev)
-            sablNast.SaveSablona(typ, novy, "", String.Join(";", pole))
+            If akce = "renam" Then
+                ' The template keeps its place in the list; another of the new name gives way.
+                If novy <> nazev Then sablNast.DelSabl(typ, novy)
+                sablNast.SaveSablona(typ, nazev, "", String.Join(";", pole))
+            Else
+                sablNast.SaveSablona(typ, novy, "", String.Join(";", pole))
+            End If
         End If
         Hide()
         RaiseEvent CloseFormOk(novy)

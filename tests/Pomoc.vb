@@ -62,10 +62,12 @@ Friend Module Pomoc
     End Sub
 
     ''' <summary>
-    ''' A private field of a window, read as the window holds it.
+    ''' A private field of a window, read as the window holds it; a WithEvents field is a property.
     ''' </summary>
     Friend Function Pole(Of T)(okno As Object, nazev As String) As T
-        Return okno.GetType.GetField(nazev, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(okno)
+        Dim f As FieldInfo = okno.GetType.GetField(nazev, BindingFlags.NonPublic Or BindingFlags.Instance)
+        If f Is Nothing Then Return okno.GetType.GetProperty(nazev, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(okno)
+        Return f.GetValue(okno)
     End Function
 
     Private Sub Casovac_Tick(sender As Object, e As EventArgs) Handles Casovac.Tick
@@ -74,7 +76,12 @@ Friend Module Pomoc
                 Zpravy.Add(f.Text & ": " & Pole(Of String)(f, "msgbox_text"))
                 f.Invoke(New MethodInvoker(AddressOf f.Close))
             ElseIf f.Modal AndAlso f.Visible AndAlso Dialogy.Count > 0 Then
-                Dialogy.Dequeue()(f)
+                Try
+                    Dialogy.Dequeue()(f)
+                Catch ex As Exception
+                    Zpravy.Add("Chyba testu: " & ex.Message)
+                    f.Close()
+                End Try
             End If
         Next
     End Sub
