@@ -1144,11 +1144,12 @@ Public Class SaveFakt
         Else
             MessageBox.Show(chyba, "Chyba",
                        MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Hlavni.Enabled = True
         End If
     End Sub
     ''' <summary>
-    ''' Entry point of the import. The main form stays disabled until RunWorkerCompleted or an
-    ''' address-creation error enables it again.
+    ''' Entry point of the import. The main form stays disabled until RunWorkerCompleted, an
+    ''' address-creation error or an address-loading error enables it again.
     ''' </summary>
     Public Sub SaveDokl()
         Hlavni.Enabled = False

@@ -76,12 +76,16 @@ Friend Module Pomoc
                 Zpravy.Add(f.Text & ": " & Pole(Of String)(f, "msgbox_text"))
                 f.Invoke(New MethodInvoker(AddressOf f.Close))
             ElseIf f.Modal AndAlso f.Visible AndAlso Dialogy.Count > 0 Then
-                Try
-                    Dialogy.Dequeue()(f)
-                Catch ex As Exception
-                    Zpravy.Add("Chyba testu: " & ex.Message)
-                    f.Close()
-                End Try
+                ' Run from the message queue, not in the tick, so a message box it opens is answered too.
+                Dim akce As Action(Of Form) = Dialogy.Dequeue()
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    Try
+                                                        akce(f)
+                                                    Catch ex As Exception
+                                                        Zpravy.Add("Chyba testu: " & ex.Message)
+                                                        f.Close()
+                                                    End Try
+                                                End Sub))
             End If
         Next
     End Sub
