@@ -77,7 +77,7 @@ Public Class NacteniTest
         hl.NUDOdRow.Value = 2
         Nacti(hl, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "doklady.xlsx"), hl.RBXls)
         Assert.Equal("1 Cislo|2 Firma|3 Castka", Nadpisy(hl))
-        Assert.Equal("F1|Alfa s.r.o.|1250.5", Bunky(hl, 0))
+        Assert.Equal("F1|Alfa s.r.o.|1250,5", Bunky(hl, 0))
         Assert.Equal("3", hl.LPolozek.Text)
         hl.Close()
     End Sub

@@ -46,6 +46,7 @@ Public Class OdeslaniTest
         Assert.Equal(3, pack.<dat:dataPackItem>.Count)
         Assert.Equal({"1250.50", "300"}, pack...<typ:priceHighSum>.Select(Function(p) p.Value))
         Assert.Equal("42.10", pack...<inv:foreignCurrency>.<typ:priceSum>.Value)
+        Assert.Equal({"2026-01-15", "2026-01-16", "2026-01-17"}, pack...<inv:date>.Select(Function(p) p.Value))
         Assert.Equal({"Alfa s.r.o.", "Beta a.s.", "Gama"}, pack...<typ:company>.Select(Function(p) p.Value))
         Assert.Equal({"F1", "F2", "F3"}, Sklad(db).<inv:invoice>...<inv:originalDocument>.Select(Function(p) p.Value))
         hl.Close()

@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports System.Reflection
 Imports System.Threading
 
@@ -28,9 +29,12 @@ Friend Module Pomoc
     End Function
 
     ''' <summary>
-    ''' Opens the main window, the program's own default instance, in the current folder.
+    ''' Opens the main window, the program's own default instance, in the current folder, in the
+    ''' Czech culture of its users (dates and numbers of the files follow it).
     ''' </summary>
     Friend Function Otevri() As ImportSeznamuDokladu.Hlavni
+        CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("cs-CZ")
+        Thread.CurrentThread.CurrentCulture = CultureInfo.DefaultThreadCurrentCulture
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
         Zpravy.Clear()
         Dialogy.Clear()
