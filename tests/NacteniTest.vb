@@ -75,7 +75,7 @@ Public Class NacteniTest
         Dim hl As ImportSeznamuDokladu.Hlavni = Otevri()
         hl.TBList.Text = "Faktury"
         hl.NUDOdRow.Value = 2
-        Nacti(hl, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "doklady.xlsx"), hl.RBXls)
+        Nacti(hl, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "doklady.xls"), hl.RBXls)
         Assert.Equal("1 Cislo|2 Firma|3 Castka", Nadpisy(hl))
         Assert.Equal("F1|Alfa s.r.o.|1250,5", Bunky(hl, 0))
         Assert.Equal("3", hl.LPolozek.Text)
