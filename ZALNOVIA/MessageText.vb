@@ -11,18 +11,25 @@ Public Class MessageText
     Private ReadOnly BStorno As New Button With {.Text = "Zrušit", .DialogResult = DialogResult.Cancel}
 
     Public Sub New()
-        LText.SetBounds(12, 12, 360, 20)
-        TBText.SetBounds(12, 36, 360, 20)
-        BOk.SetBounds(216, 68, 75, 25)
-        BStorno.SetBounds(297, 68, 75, 25)
-        Controls.AddRange({LText, TBText, BOk, BStorno})
-        AcceptButton = BOk
-        CancelButton = BStorno
-        ClientSize = New Size(384, 104)
-        FormBorderStyle = FormBorderStyle.FixedDialog
-        MaximizeBox = False
-        MinimizeBox = False
-        StartPosition = FormStartPosition.CenterScreen
+        Rozloz(Me, LText, TBText, BOk, BStorno)
+    End Sub
+
+    ''' <summary>
+    ''' Lays out a window that asks for one line of text: the prompt, the text box, OK and Cancel.
+    ''' </summary>
+    Friend Shared Sub Rozloz(okno As Form, popis As Label, pole As TextBox, ok As Button, storno As Button)
+        popis.SetBounds(12, 12, 360, 20)
+        pole.SetBounds(12, 36, 360, 20)
+        ok.SetBounds(216, 68, 75, 25)
+        storno.SetBounds(297, 68, 75, 25)
+        okno.Controls.AddRange({popis, pole, ok, storno})
+        okno.AcceptButton = ok
+        okno.CancelButton = storno
+        okno.ClientSize = New Size(384, 104)
+        okno.FormBorderStyle = FormBorderStyle.FixedDialog
+        okno.MaximizeBox = False
+        okno.MinimizeBox = False
+        okno.StartPosition = FormStartPosition.CenterScreen
     End Sub
 
     Public Sub ShowIn(titulek As String, text As String)

@@ -18,18 +18,7 @@ Public Class SablRename
     Private WithEvents BStorno As New Button With {.Text = "Zrušit"}
 
     Public Sub New()
-        LText.SetBounds(12, 12, 360, 20)
-        TBNazev.SetBounds(12, 36, 360, 20)
-        BOk.SetBounds(216, 68, 75, 25)
-        BStorno.SetBounds(297, 68, 75, 25)
-        Controls.AddRange({LText, TBNazev, BOk, BStorno})
-        AcceptButton = BOk
-        CancelButton = BStorno
-        ClientSize = New Size(384, 104)
-        FormBorderStyle = FormBorderStyle.FixedDialog
-        MaximizeBox = False
-        MinimizeBox = False
-        StartPosition = FormStartPosition.CenterScreen
+        MessageText.Rozloz(Me, LText, TBNazev, BOk, BStorno)
     End Sub
 
     Public Sub ShowIn(akce As String, typ As String, nazev As String)
