@@ -53,8 +53,7 @@ Public Class ZalozAdresy
         Dim list As List(Of RowListAdr) = e.Argument(1)
         e.Result = kontrXml.Odesli(Kod,
             <dat:dataPack id=<%= Kod %> ico=<%= row.ico %> application="ImportSeznamuDokladu" version="2.0" note="Založení adres">
-                <%= From a In list Select
-                    <dat:dataPackItem id=<%= Kod & list.IndexOf(a) %> version="2.0">
+                <%= list.Select(Function(a, i) <dat:dataPackItem id=<%= Kod & i %> version="2.0">
                         <adb:addressbook version="2.0">
                             <adb:addressbookHeader>
                                 <adb:identity>
@@ -78,7 +77,7 @@ Public Class ZalozAdresy
                                 </adb:accountItem>
                             </adb:addressbookAccount>
                         </adb:addressbook>
-                    </dat:dataPackItem> %>
+                    </dat:dataPackItem>) %>
             </dat:dataPack>, row)
     End Sub
 
