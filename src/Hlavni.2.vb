@@ -312,10 +312,10 @@ Partial Public Class Hlavni
             pocRow = GVData.Rows.Count
 
             ' Widths are fitted only for fewer than 20 columns. They are sized from the heading
-            ' and the first data row.
+            ' and the first data row, or from the heading alone when there is no data row.
             If GVData.Columns.Count < 20 Then
                 For i As Integer = 0 To GVData.Columns.Count - 1
-                    GVData.Columns.Item(i).Width = GetWidth(GVData.Columns.Item(i).Name, GVData.Rows(0).Cells(i).Value.ToString)
+                    GVData.Columns.Item(i).Width = GetWidth(GVData.Columns.Item(i).Name, If(pocRow > 0, Convert.ToString(GVData.Rows(0).Cells(i).Value), Nothing))
                 Next
             End If
 

@@ -132,9 +132,10 @@ Public Class ObsluhaNastaveni
             Dim HL As Hlavni = Hlavni
 
             ' Field order here must match the indexes read in LoadNastOstatni. The separator is
-            ' stored as its character code, so ";" becomes 59 and cannot split its own line.
+            ' stored as its character code, so ";" becomes 59 and cannot split its own line. An empty
+            ' separator is stored as ";", which the next start puts in the empty box anyway.
             t = HL.TBVybSou.Text & ";" & HL.LVybSou.Text & ";" & HL.RBXls.Checked & ";" & HL.RBXlsAlter.Checked & ";" & HL.RBCsv.Checked & ";" _
-                & HL.TBList.Text & ";" & HL.NUDOdRow.Value & ";" & Asc(Hlavni.TBOddel.Text) & ";" & HL.CBKodovani.Text & ";" & HL.CBSablona.Text & ";" _
+                & HL.TBList.Text & ";" & HL.NUDOdRow.Value & ";" & Asc(If(Hlavni.TBOddel.Text = "", ";", Hlavni.TBOddel.Text)) & ";" & HL.CBKodovani.Text & ";" & HL.CBSablona.Text & ";" _
                 & HL.RBFakV.Checked & ";" & HL.RBFakP.Checked & ";" & HL.NUDPorList.Value & ";" & HL.RBXml.Checked & ";" _
                 & HL.RBDobroV.Checked & ";" & HL.RBVruboV.Checked & ";" & HL.RBZalFV.Checked & ";" & HL.RBOstPohlV.Checked & ";" & HL.RBProformaFV.Checked _
                 & ";" & HL.RBOprDoklV.Checked & ";" & HL.RBPenaleV.Checked & ";" & HL.RBDobroP.Checked & ";" & HL.RBVruboP.Checked & ";" & HL.RBZalFP.Checked _

@@ -70,8 +70,8 @@ Public Class ObsluhaSablona
         With Hlavni
 
             If txt <> "" Then
-                ' An exception stops restoring silently. Fields before the failing one keep their
-                ' new values and fields after it keep what they had.
+                ' An exception stops restoring and is reported. Fields before the failing one keep
+                ' their new values and fields after it keep what they had.
                 Try
                     Dim l As Object = Split(txt, ";")
 
@@ -134,6 +134,7 @@ Public Class ObsluhaSablona
                     If delka > 47 Then .TBUcetOddel.Text = l(47) Else .TBUcetOddel.Text = ""
 
                 Catch ex As Exception
+                    MessageBox.Show("Šablonu nelze celou načíst: " & ex.Message, "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             Else

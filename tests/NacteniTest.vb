@@ -39,6 +39,10 @@ Public Class NacteniTest
         Assert.Equal(Color.White, hl.GVData.Rows(1).DefaultCellStyle.BackColor)
         Assert.Equal(Color.PeachPuff, hl.GVData.Rows(2).DefaultCellStyle.BackColor)
         Assert.True(hl.BSaveDokl.Enabled)
+        File.WriteAllText(Path.Combine(cesta, "nadpisy.csv"), "Číslo;Firma" & vbLf, Encoding.UTF8)
+        Nacti(hl, Path.Combine(cesta, "nadpisy.csv"), hl.RBCsv)
+        Assert.Equal("1 Číslo|2 Firma", Nadpisy(hl))
+        Assert.Equal("0", hl.LPolozek.Text)
         hl.Close()
     End Sub
 

@@ -35,6 +35,11 @@ Public Class StartTest
         Assert.Equal("windows-1250", hl.CBKodovani.Text)
         Assert.True(hl.RBDobroP.Checked)
         Assert.False(hl.RBFakV.Checked)
+        hl.TBOddel.Text = ""
+        hl.Close()
+        hl = Otevri()
+        Assert.Equal("/data/doklady.csv", hl.TBVybSou.Text)
+        Assert.Equal(";", hl.TBOddel.Text)
         hl.Close()
     End Sub
 
