@@ -1,5 +1,19 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class Hlavni
     Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -1906,5 +1920,157 @@ Partial Class Hlavni
         Me.PerformLayout()
 
     End Sub
+
+    Friend WithEvents BNastav As Button
+    Friend WithEvents OFD1 As OpenFileDialog
+    Friend WithEvents BOk As Button
+    Friend WithEvents Logo As PictureBox
+    Friend WithEvents GBImpSou As GroupBox
+    Friend WithEvents TBVybSou As TextBox
+    Friend WithEvents BVybSou As Button
+    Friend WithEvents LVybSou As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents RBCsv As RadioButton
+    Friend WithEvents RBXlsAlter As RadioButton
+    Friend WithEvents RBXls As RadioButton
+    Friend WithEvents TBList As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents CBKodovani As ComboBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents NUDOdRow As NumericUpDown
+    Friend WithEvents Label3 As Label
+    Friend WithEvents TBOddel As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents BLoadFile As Button
+    Friend WithEvents Label6 As Label
+    Friend WithEvents LPolozek As Label
+    Friend WithEvents GVData As DataGridView
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents RBFakV As RadioButton
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents NUDCisFak As NumericUpDown
+    Friend WithEvents Ltxt1 As Label
+    Friend WithEvents GBSablona As GroupBox
+    Friend WithEvents NUDMena As NumericUpDown
+    Friend WithEvents Ltxt8 As Label
+    Friend WithEvents NUDVarSym As NumericUpDown
+    Friend WithEvents Ltxt7 As Label
+    Friend WithEvents NUDFirma As NumericUpDown
+    Friend WithEvents Ltxt6 As Label
+    Friend WithEvents NUDText As NumericUpDown
+    Friend WithEvents Ltxt5 As Label
+    Friend WithEvents Ltxt2 As Label
+    Friend WithEvents NUDCastCelk As NumericUpDown
+    Friend WithEvents Ltxt4 As Label
+    Friend WithEvents NUDDatVysPri As NumericUpDown
+    Friend WithEvents Ltxt3 As Label
+    Friend WithEvents NUDDatSplat As NumericUpDown
+    Friend WithEvents BSaveImp As Button
+    Friend WithEvents BSaveDokl As Button
+    Friend WithEvents Ltxt9 As Label
+    Friend WithEvents TBDomMena As TextBox
+    Friend WithEvents ChBCenaSMenou As CheckBox
+    Friend WithEvents CBSablona As ComboBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents NUDZakl0 As NumericUpDown
+    Friend WithEvents Ltxt10 As Label
+    Friend WithEvents NUDZakPlneDPH As NumericUpDown
+    Friend WithEvents Ltxt12 As Label
+    Friend WithEvents NUDZak1Sniz As NumericUpDown
+    Friend WithEvents Ltxt11 As Label
+    Friend WithEvents NUDDic As NumericUpDown
+    Friend WithEvents Ltxt14 As Label
+    Friend WithEvents NUDIc As NumericUpDown
+    Friend WithEvents Ltxt13 As Label
+    Friend WithEvents NUDStr As NumericUpDown
+    Friend WithEvents Ltxt17 As Label
+    Friend WithEvents NUDZak As NumericUpDown
+    Friend WithEvents Ltxt16 As Label
+    Friend WithEvents Ltxt15 As Label
+    Friend WithEvents NUDDatDuzp As NumericUpDown
+    Friend WithEvents NUDCutRow As NumericUpDown
+    Friend WithEvents Label8 As Label
+    Friend WithEvents NUDZpuUhr As NumericUpDown
+    Friend WithEvents Ltxt18 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents TBDatum As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents BRenameSabl As Button
+    Friend WithEvents BDelSabl As Button
+    Friend WithEvents BKopieSabl As Button
+    Friend WithEvents NUDUlice As NumericUpDown
+    Friend WithEvents Ltxt19 As Label
+    Friend WithEvents NUDPsc As NumericUpDown
+    Friend WithEvents Ltxt21 As Label
+    Friend WithEvents NUDMesto As NumericUpDown
+    Friend WithEvents Ltxt20 As Label
+    Friend WithEvents RBFakP As RadioButton
+    Friend WithEvents NUDCastCizMena As NumericUpDown
+    Friend WithEvents Ltxt22 As Label
+    Friend WithEvents TBDokl As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents NUDDokl As NumericUpDown
+    Friend WithEvents Label12 As Label
+    Friend WithEvents NUDDph1Sniz As NumericUpDown
+    Friend WithEvents Label14 As Label
+    Friend WithEvents NUDZak2Sniz As NumericUpDown
+    Friend WithEvents Label13 As Label
+    Friend WithEvents NUDDph2Sniz As NumericUpDown
+    Friend WithEvents Label15 As Label
+    Friend WithEvents NUDZaokr As NumericUpDown
+    Friend WithEvents Label17 As Label
+    Friend WithEvents NUDDphPlne As NumericUpDown
+    Friend WithEvents Label16 As Label
+    Friend WithEvents NUDPorList As NumericUpDown
+    Friend WithEvents Label31 As Label
+    Friend WithEvents BFirmy As Button
+    Friend WithEvents CBFirma As ComboBox
+    Friend WithEvents LFirma As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents NUDFirma2 As NumericUpDown
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents NUDPhone As NumericUpDown
+    Friend WithEvents NUDEmail As NumericUpDown
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents RBXml As RadioButton
+    Friend WithEvents RBOprDoklP As RadioButton
+    Friend WithEvents RBProformaFP As RadioButton
+    Friend WithEvents RBZavazekP As RadioButton
+    Friend WithEvents RBZalFP As RadioButton
+    Friend WithEvents RBVruboP As RadioButton
+    Friend WithEvents RBDobroP As RadioButton
+    Friend WithEvents RBOprDoklV As RadioButton
+    Friend WithEvents RBOstPohlV As RadioButton
+    Friend WithEvents RBPenaleV As RadioButton
+    Friend WithEvents RBProformaFV As RadioButton
+    Friend WithEvents RBZalFV As RadioButton
+    Friend WithEvents RBVruboV As RadioButton
+    Friend WithEvents RBDobroV As RadioButton
+    Friend WithEvents ChBZalAdr As CheckBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents NUDAdresaFull As NumericUpDown
+    Friend WithEvents TBAdrOddel As TextBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents NUDName2 As NumericUpDown
+    Friend WithEvents Label30 As Label
+    Friend WithEvents NUDName As NumericUpDown
+    Friend WithEvents Label32 As Label
+    Friend WithEvents NUDUcet As NumericUpDown
+    Friend WithEvents NUDBanka As NumericUpDown
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Label36 As Label
+    Friend WithEvents NUDUcetFull As NumericUpDown
+    Friend WithEvents TBUcetOddel As TextBox
+    Friend WithEvents Label37 As Label
 
 End Class
