@@ -263,7 +263,6 @@ Partial Public Class Hlavni
         ' pokud načte OK, tak show zprávě
         If ok = True Then
 
-            Dim Lpol As New ListViewItem
             Dim mess As New ZALNOVIA.MessagePJ
 
             Me.Activate()

@@ -118,7 +118,6 @@ Public Class KontrNastaveni
                 Return False
             End If
         End If
-        frmHlavni = Nothing
         Return True
     End Function
 End Class

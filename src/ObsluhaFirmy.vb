@@ -21,7 +21,6 @@ Public Class ObsluhaFirmy
                             End If
                         End If
                     End While
-                    sr.Close()
                 End Using
             End If
         Catch ex As Exception

@@ -38,8 +38,6 @@ Public Class ObsluhaNastaveni
                 Dim [OF] As New ObsluhaFirmy
                 [OF].nactiFirmy()
             End If
-
-            HL = Nothing
         Catch ex As Exception
             MessageBox.Show("Nepodařilo se načíst nastavení." & vbNewLine &
                         "Zkuste smazat soubor nastav.txt, nastav.ini a nastav.csv a zkuste to znovu.",
@@ -62,7 +60,7 @@ Public Class ObsluhaNastaveni
                     ' Fields have no quoting and are matched only by position. Booleans are read
                     ' back from the "True"/"False" text written on save.
                     Dim pom$() = s.Split(";")
-                    Dim c As Integer = s.Split(";").ToList.Count
+                    Dim c As Integer = pom.Length
                     ''nacteny retezec
                     If c > 0 Then HL.TBVybSou.Text = pom(0)
                     ' Each field is read only if present, so a shorter line from an older file
@@ -121,8 +119,6 @@ Public Class ObsluhaNastaveni
 
             HL.RBFakV.Checked = True
         End If
-
-        HL = Nothing
     End Sub
 
     Public Sub SaveNastOstatni()
@@ -140,8 +136,6 @@ Public Class ObsluhaNastaveni
                 & HL.RBDobroV.Checked & ";" & HL.RBVruboV.Checked & ";" & HL.RBZalFV.Checked & ";" & HL.RBOstPohlV.Checked & ";" & HL.RBProformaFV.Checked _
                 & ";" & HL.RBOprDoklV.Checked & ";" & HL.RBPenaleV.Checked & ";" & HL.RBDobroP.Checked & ";" & HL.RBVruboP.Checked & ";" & HL.RBZalFP.Checked _
                 & ";" & HL.RBZavazekP.Checked & ";" & HL.RBProformaFP.Checked & ";" & HL.RBOprDoklP.Checked
-
-            HL = Nothing
 
             sw.WriteLine(t)
             sw.Flush()

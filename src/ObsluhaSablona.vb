@@ -1,7 +1,5 @@
 Public Class ObsluhaSablona
 
-    Private ReadOnly sablNast As New ZALNOVIA.SablNast
-
     ''' <summary>
     ''' Returns 0 for any text IsNumeric rejects, such as "" or "abc". CInt rounds half to even, so
     ''' "2.5" gives 2, and a value outside Integer range raises OverflowException.
@@ -73,9 +71,9 @@ Public Class ObsluhaSablona
                 ' An exception stops restoring and is reported. Fields before the failing one keep
                 ' their new values and fields after it keep what they had.
                 Try
-                    Dim l As Object = Split(txt, ";")
+                    Dim l As String() = Split(txt, ";")
 
-                    Dim delka As Integer = l.length
+                    Dim delka As Integer = l.Length
 
                     ' Indices 0 and 1 are skipped, so restoring never changes the type or the
                     ' template name. Every field missing from a shorter line falls back to its
@@ -205,14 +203,11 @@ Public Class ObsluhaSablona
         End With
     End Sub
     ''' <summary>
-    ''' The list is appended to, not cleared, so calling this twice adds duplicates. pole is
-    ''' late-bound and must expose length and indexing.
+    ''' The list is appended to, not cleared, so calling this twice adds duplicates.
     ''' </summary>
-    Public Sub NaplnCBSabl(pole As Object)
-        Dim i As Object
-
-        If pole.length > 0 Then
-            For i = 0 To (pole.length - 1)
+    Public Sub NaplnCBSabl(pole As String())
+        If pole.Length > 0 Then
+            For i As Integer = 0 To (pole.Length - 1)
                 ' In VB, comparing a string with Nothing treats "" as equal, so empty entries are
                 ' skipped as well as missing ones.
                 If pole(i) <> Nothing Then

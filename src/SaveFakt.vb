@@ -220,14 +220,12 @@ Public Class SaveFakt
     ''' makes the caller write the full address instead of a reference.
     ''' </summary>
     Private Function GetIdAdr(listAdrId As List(Of RowIdIcoAdr), ico As String) As String
-        Dim idAdr As String = String.Empty
-
         For i As Integer = 1 To listAdrId.Count - 1
             If ico.Equals(listAdrId(i).icoAdr) Then
                 Return listAdrId(i).idAdr
             End If
         Next
-        Return idAdr
+        Return String.Empty
     End Function
 
     ' Tato metoda je použita jako vlastní obsluha události DoWork BackgroundWorker.
@@ -917,16 +915,14 @@ Public Class SaveFakt
         If IsNothing(p2dAdr) Then
             p2dAdr = NactiAdrSkl.NactiAdresy("")
         End If
-        Dim listAdrId As New List(Of RowIdIcoAdr)
-        listAdrId = GetAdrId(p2dAdr)
+        Dim listAdrId As List(Of RowIdIcoAdr) = GetAdrId(p2dAdr)
 
         ' The order of the Add calls defines the e.Argument indexes read in BGW1_DoWork. Both
         ' places must change together.
         Dim listParam As New List(Of Object)
         With Hlavni
-            Dim dataTAb As New DataTable
-            dataTAb = .GVData.DataSource
-            listParam.Add(dataTAb)
+            Dim dataTab As DataTable = .GVData.DataSource
+            listParam.Add(dataTab)
             listParam.Add(.PathPohoda) 'umístění Pohody
             listParam.Add(.IcZak) 'ičo zákazníka
             listParam.Add(.Database) 'databezy
@@ -1028,7 +1024,6 @@ Public Class SaveFakt
                 Dim adrOk As Boolean = False
                 Dim pos As Integer
 
-                pos = .NUDFirma.Value - 1
                 Dim nazev As String = SpojValue(tableDat, i, .NUDFirma.Value - 1, .NUDFirma2.Value - 1)
                 If Not nazev.Equals(String.Empty) Then
                     rowAd.firmaAdr = nazev
