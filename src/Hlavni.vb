@@ -118,15 +118,15 @@ Partial Public Class Hlavni
     End Sub
 
     Private Sub Hlavni_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        Dim NactiNast As New ObsluhaNastaveni
+        Dim obslNast As New ObsluhaNastaveni
         ' This stores what LoadNastOstatni read at startup.
-        NactiNast.SaveNastOstatni()
+        obslNast.SaveNastOstatni()
     End Sub
 
     ' po zavření nastavení
     Private Sub Konec_nastaveni() Handles Nastaveni.CloseForm
-        Dim NactiNast As New ObsluhaNastaveni
-        NactiNast.NactiNast()
+        Dim obslNast As New ObsluhaNastaveni
+        obslNast.NactiNast()
     End Sub
 
     Private Sub BNastav_Click(sender As Object, e As EventArgs) Handles BNastav.Click
@@ -435,12 +435,12 @@ Partial Public Class Hlavni
 
     Private Sub BSaveDokl_Click(sender As Object, e As EventArgs) Handles BSaveDokl.Click
 
-        Dim KontrNastav As New KontrNastaveni
+        Dim knastav As New KontrNastaveni
         Dim Msave As New SaveFakt
         Dim errors As String = ""
 
         ' kontrola nastavení
-        If KontrNastav.KontrNastav(errors, 1) Then
+        If knastav.KontrNastav(errors, 1) Then
             Msave.SaveDokl()
         Else
             MessageBox.Show(errors, "Chyba nastavení", MessageBoxButtons.OK, MessageBoxIcon.Error)

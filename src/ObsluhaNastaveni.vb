@@ -35,8 +35,8 @@ Public Class ObsluhaNastaveni
             HL.BFirmy.Visible = HL.MultiLicence
             HL.CBFirma.Visible = HL.MultiLicence
             If HL.MultiLicence Then
-                Dim [OF] As New ObsluhaFirmy
-                [OF].nactiFirmy()
+                Dim fir As New ObsluhaFirmy
+                fir.nactiFirmy()
             End If
         Catch ex As Exception
             MessageBox.Show("Nepodařilo se načíst nastavení." & vbNewLine &

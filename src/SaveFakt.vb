@@ -231,13 +231,13 @@ Public Class SaveFakt
     ' Tato metoda je použita jako vlastní obsluha události DoWork BackgroundWorker.
     Private Sub BGW1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGW1.DoWork
         Try
-            Dim rowValue = New XmlWriterSettings With {.Indent = True}
+            Dim settingsXml = New XmlWriterSettings With {.Indent = True}
 
             ' The argument indexes must match the order of the Add calls in GetParam. Inserting a
             ' parameter there shifts every index below it.
             Dim dataTab As DataTable = e.Argument(0)
             Dim pathPohoda As String = e.Argument(1)
-            Dim icoZAk As String = e.Argument(2)
+            Dim icoZak As String = e.Argument(2)
             Dim database As String = e.Argument(3)
             Dim nameUziv As String = e.Argument(4)
             Dim passUziv As String = e.Argument(5)
@@ -254,10 +254,10 @@ Public Class SaveFakt
             Dim pozDatVyst As Integer = e.Argument(9)
             Dim pozDatSpla As Integer = e.Argument(10)
 
-            Dim pozZakl As Integer = e.Argument(11)
+            Dim pozCastCelk As Integer = e.Argument(11)
             Dim pozText As Integer = e.Argument(12)
 
-            Dim pozAdr As Integer = e.Argument(13)
+            Dim pozFirma As Integer = e.Argument(13)
             Dim pozVarSym As Integer = e.Argument(14)
 
             Dim pozMena As Integer = e.Argument(15)
@@ -299,7 +299,7 @@ Public Class SaveFakt
 
                 Dim str As String() = kodFirmy.Split(";")
                 If str.Length > 0 AndAlso Not str(0).Equals("") Then
-                    icoZAk = str(0) 'mění se ičo z textfieldu
+                    icoZak = str(0) 'mění se ičo z textfieldu
                 End If
                 If str.Length > 1 AndAlso Not str(1).Equals("") Then
                     database = str(1) 'mění se database z textfieldu
@@ -307,7 +307,7 @@ Public Class SaveFakt
 
             End If
 
-            Dim pozAdr2 As Integer = e.Argument(41)
+            Dim pozFirma2 As Integer = e.Argument(41)
             Dim pozTel As Integer = e.Argument(42)
             Dim pozEmail As Integer = e.Argument(43)
             Dim pozAdrFull As Integer = e.Argument(44)
@@ -323,7 +323,7 @@ Public Class SaveFakt
 
             ' One file per document code. A new run of the same type overwrites it. The xml folder
             ' under the current directory has to exist, or Create throws and the whole run fails.
-            Using writeXml As XmlWriter = System.Xml.XmlWriter.Create(Path.Combine(Directory.GetCurrentDirectory, "xml", kodDokl & ".xml"), rowValue)
+            Using writeXml As XmlWriter = System.Xml.XmlWriter.Create(Path.Combine(Directory.GetCurrentDirectory, "xml", kodDokl & ".xml"), settingsXml)
                 writeXml.WriteStartDocument()
                 writeXml.WriteStartElement("dat", "dataPack", "http://www.stormware.cz/schema/version_2/data.xsd")
                 ' The typ and inv prefixes are declared once on the root. Child elements are
@@ -339,7 +339,7 @@ Public Class SaveFakt
 
                 ' IČO of the accounting unit the pack is meant for, possibly taken from the
                 ' company code above.
-                writeXml.WriteAttributeString("ico", icoZAk)
+                writeXml.WriteAttributeString("ico", icoZak)
 
                 ' Example: maxRow 9 with a cut of 2 gives 7, so rows 0 to 7 are written and the
                 ' last two are skipped.
@@ -462,7 +462,7 @@ Public Class SaveFakt
 
                         ' The partner block is written only when a company column is mapped. The
                         ' IČO, address and contact columns alone do not create it.
-                        If pozAdr > -1 Then 'je adresa
+                        If pozFirma > -1 Then 'je adresa
                             writeXml.WriteStartElement("inv", "partnerIdentity", Nothing)
 
                             Dim idAdr As String = String.Empty
@@ -476,16 +476,16 @@ Public Class SaveFakt
                             If idAdr.Equals(String.Empty) Then
                                 writeXml.WriteStartElement("typ", "address", Nothing) 'firma
                                 Dim company As String = ""
-                                If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozAdr)) Then 'firma
-                                    company = dataTab.Rows(v).Item(pozAdr)
+                                If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozFirma)) Then 'firma
+                                    company = dataTab.Rows(v).Item(pozFirma)
                                 End If
                                 ' The second company column is appended after a space, and only
                                 ' when the first part is non-empty.
-                                If pozAdr2 > -1 Then 'pokud existuje 2. sloupeček
+                                If pozFirma2 > -1 Then 'pokud existuje 2. sloupeček
                                     If Not company.Equals(String.Empty) Then
                                         company = company & " "
                                     End If
-                                    company = company & dataTab.Rows(v).Item(pozAdr2)
+                                    company = company & dataTab.Rows(v).Item(pozFirma2)
                                 End If
 
                                 Dim fullAdr As New RowFullAdr("", "", "") 'adresa (lze zadat v jednom sloupečku s odělovačem nebo ve dvou zvlášť)
@@ -588,25 +588,25 @@ Public Class SaveFakt
 
                         ' Currency of the row, compared below with the home currency text to
                         ' choose between a foreign and a home block.
-                        Dim priceLast As String = ""
+                        Dim mena As String = ""
 
                         ' When the price carries its currency, the non-numeric suffix of the total
                         ' is used. A non-empty currency column below replaces it.
-                        If pozZakl > -1 AndAlso pozMena > -1 Then 'pokud je měna uvedena u ceny
+                        If pozCastCelk > -1 AndAlso pozMena > -1 Then 'pokud je měna uvedena u ceny
                             If cenaSMenou Then
-                                priceLast = DejMenu(dataTab.Rows(v).Item(pozZakl))
+                                mena = DejMenu(dataTab.Rows(v).Item(pozCastCelk))
                             End If
                         End If
 
                         ' Without a currency column every row is treated as home currency.
                         If pozMena > -1 Then 'pokud se oddělí standardní měna od cizí
                             If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozMena)) Then
-                                priceLast = dataTab.Rows(v).Item(pozMena)
+                                mena = dataTab.Rows(v).Item(pozMena)
                             End If
                             ' Any mismatch, including an empty currency when the home currency
                             ' text is not empty, goes to the foreign block. The comparison is
                             ' exact and case-sensitive.
-                            If Not domMena = priceLast Then
+                            If Not domMena = mena Then
                                 writeXml.WriteStartElement("inv", "foreignCurrency", Nothing)
 
                                 If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozMena)) Then
@@ -629,10 +629,10 @@ Public Class SaveFakt
                                         fPrice = False
                                     End If
                                 End If
-                                If pozZakl > -1 Then
-                                    If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozZakl)) And fPrice Then
+                                If pozCastCelk > -1 Then
+                                    If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozCastCelk)) And fPrice Then
                                         writeXml.WriteStartElement("typ", "priceSum", Nothing) 'cena v cizí měně
-                                        writeXml.WriteValue(cis.DejCisloPohoda(dataTab.Rows(v).Item(pozZakl)))
+                                        writeXml.WriteValue(cis.DejCisloPohoda(dataTab.Rows(v).Item(pozCastCelk)))
                                         writeXml.WriteEndElement()
                                     End If
                                 End If
@@ -641,10 +641,10 @@ Public Class SaveFakt
                                 ' The same home-currency block is repeated for rows without a
                                 ' currency column. Changes to one should be made to both.
                                 writeXml.WriteStartElement("inv", "homeCurrency", Nothing)
-                                If pozZakl > -1 Then 'celkem
-                                    If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozZakl)) Then
+                                If pozCastCelk > -1 Then 'celkem
+                                    If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozCastCelk)) Then
                                         writeXml.WriteStartElement("typ", "priceHighSum", Nothing)
-                                        writeXml.WriteValue(cis.DejCisloPohoda(dataTab.Rows(v).Item(pozZakl)))
+                                        writeXml.WriteValue(cis.DejCisloPohoda(dataTab.Rows(v).Item(pozCastCelk)))
                                         writeXml.WriteEndElement()
                                     End If
                                 End If
@@ -723,10 +723,10 @@ Public Class SaveFakt
                             ' Copy of the home-currency block above, used when no currency column
                             ' is mapped.
                             writeXml.WriteStartElement("inv", "homeCurrency", Nothing)
-                            If pozZakl > -1 Then 'celkem
-                                If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozZakl)) Then
+                            If pozCastCelk > -1 Then 'celkem
+                                If kontrXml.NotEmptyOrDbNull(dataTab.Rows(v).Item(pozCastCelk)) Then
                                     writeXml.WriteStartElement("typ", "priceHighSum", Nothing)
-                                    writeXml.WriteValue(cis.DejCisloPohoda(dataTab.Rows(v).Item(pozZakl)))
+                                    writeXml.WriteValue(cis.DejCisloPohoda(dataTab.Rows(v).Item(pozCastCelk)))
                                     writeXml.WriteEndElement()
                                 End If
                             End If
@@ -820,10 +820,10 @@ Public Class SaveFakt
             kontrXml.DejIni(kodDokl, database)
 
             ' zavolá se Pohoda
-            Dim v_progarm As String = kontrXml.VolejPohodu(kodDokl, pathPohoda, nameUziv, passUziv, False) ' vraci chybu
+            Dim chyba As String = kontrXml.VolejPohodu(kodDokl, pathPohoda, nameUziv, passUziv, False) ' vraci chybu
             ' VolejPohodu returns the error text, and an empty string means the import succeeded.
-            If Not v_progarm = "" Then
-                MessageBox.Show("Import neproběhl: " & vbNewLine & v_progarm,
+            If Not chyba = "" Then
+                MessageBox.Show("Import neproběhl: " & vbNewLine & chyba,
                                     "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 'chybová hláška a předání false - chyba při načítání
                 e.Result = False
